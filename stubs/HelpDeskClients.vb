@@ -1,0 +1,39 @@
+' Stand-in for the help desk web service's client proxies: it does the service's work itself on
+' the DataSet XML file that the environment variable HELPDESK_DATA names, read on each call.
+Imports System.Data
+
+Namespace MelleLio.WsHelpDesk.Proxy
+    Public Class AuthenticationClient
+        Public Function getThemeDetails() As DataSet
+            Return HelpDeskData.Rows("Theme", Nothing)
+        End Function
+    End Class
+
+    Public Class RequestClient
+        ' Header id "0" asks for the headings; any other id for the sub-texts of the heading given.
+        Public Function GetloginHeaderText1(ByVal headerId As String, ByVal headerText As String) As DataSet
+            If headerId = "0" Then Return HelpDeskData.Rows("LoginHeader", Nothing)
+            Return HelpDeskData.Rows("LoginSubtext", headerText)
+        End Function
+    End Class
+
+    Friend Module HelpDeskData
+        ' A DataSet whose first table holds the rows of the file's table, those whose HeaderText
+        ' is the one given when one is; empty when the file holds no such table.
+        Function Rows(ByVal tableName As String, ByVal headerText As String) As DataSet
+            Dim data As New DataSet()
+            data.ReadXml(Environment.GetEnvironmentVariable("HELPDESK_DATA"))
+            Dim result As New DataSet()
+            If Not data.Tables.Contains(tableName) Then
+                result.Tables.Add(tableName)
+                Return result
+            End If
+            Dim table As DataTable = data.Tables(tableName).Clone()
+            For Each row As DataRow In data.Tables(tableName).Rows
+                If headerText Is Nothing OrElse String.Equals(row("HeaderText").ToString(), headerText) Then table.ImportRow(row)
+            Next
+            result.Tables.Add(table)
+            Return result
+        End Function
+    End Module
+End Namespace
