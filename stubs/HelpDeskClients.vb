@@ -1,6 +1,5 @@
 ' Stand-in for the help desk web service's client proxies: it does the service's work itself on
 ' the DataSet XML file that the environment variable HELPDESK_DATA names, read on each call.
-Imports System.Data
 
 Namespace MelleLio.WsHelpDesk.Proxy
     Public Class AuthenticationClient

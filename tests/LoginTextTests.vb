@@ -1,9 +1,3 @@
-Imports System.IO
-Imports System.Net
-Imports System.Net.Http
-Imports System.Text.RegularExpressions
-Imports Xunit
-
 ' Starts the README's start script on a free loopback port, with the help desk data in a temporary
 ' file that each test writes, and stops it with SIGTERM so that it stops both of its servers.
 Public Class PageServer
