@@ -22,15 +22,12 @@ Namespace MelleLio.WsHelpDesk.Proxy
         Function Rows(ByVal tableName As String, ByVal headerText As String) As DataSet
             Dim data As New DataSet()
             data.ReadXml(Environment.GetEnvironmentVariable("HELPDESK_DATA"))
-            Dim result As New DataSet()
-            If Not data.Tables.Contains(tableName) Then
-                result.Tables.Add(tableName)
-                Return result
-            End If
-            Dim table As DataTable = data.Tables(tableName).Clone()
-            For Each row As DataRow In data.Tables(tableName).Rows
+            Dim source As DataTable = If(data.Tables(tableName), New DataTable(tableName))
+            Dim table As DataTable = source.Clone()
+            For Each row As DataRow In source.Rows
                 If headerText Is Nothing OrElse String.Equals(row("HeaderText").ToString(), headerText) Then table.ImportRow(row)
             Next
+            Dim result As New DataSet()
             result.Tables.Add(table)
             Return result
         End Function

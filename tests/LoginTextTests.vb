@@ -60,8 +60,8 @@ Public Class LoginTextTests
         Return client.GetStringAsync(server.Address & "/LoginText.aspx").Result
     End Function
 
-    Private Shared Function Heading(page As String, id As String) As String
-        Return Regex.Match(page, "<span id=""" & id & """[^>]*>(.*?)</span>").Groups(1).Value
+    Private Shared Function Headings(page As String) As String()
+        Return {"uxlblHeading", "uxlblHeading1", "uxlblHeading2"}.Select(Function(id) Regex.Match(page, "<span id=""" & id & """[^>]*>(.*?)</span>").Groups(1).Value).ToArray()
     End Function
 
     Private Shared Function GridRows(page As String, id As String) As String()
@@ -84,7 +84,7 @@ Public Class LoginTextTests
                  <LoginSubtext><HeaderText>Security</HeaderText><Subtext>Log out when done</Subtext></LoginSubtext>
              </HelpDesk>)
         Dim page = GetPage(NewSession())
-        Assert.Equal({"Welcome", "Fees", "Security"}, {Heading(page, "uxlblHeading"), Heading(page, "uxlblHeading1"), Heading(page, "uxlblHeading2")})
+        Assert.Equal({"Welcome", "Fees", "Security"}, Headings(page))
         Assert.Equal({"Card fee 2%"}, GridRows(page, "uxSubGrid1"))
         Assert.Equal({"Keep your PIN secret", "Log out when done"}, GridRows(page, "uxSubGrid2"))
         Assert.Contains("href=""App_Themes/bank_theme1/NewCSS/css/night.css""", page)
@@ -92,7 +92,7 @@ Public Class LoginTextTests
 
     <Fact>
     Public Sub LoginButton_RedirectsToTheLoginPage()
-        Write(<HelpDesk><%= Headers("Welcome", "Fees", "Security") %></HelpDesk>)
+        Write(<HelpDesk/>)
         Dim client = NewSession()
         Dim page = GetPage(client)
         Dim form = New Dictionary(Of String, String) From {{"uxbtnLogin", "Login"}}
@@ -107,9 +107,9 @@ Public Class LoginTextTests
     <Fact>
     Public Sub NoThemeRow_NewSessionGetsTheBlueStylesheet_SessionWithAThemeKeepsIt()
         Dim themed = NewSession()
-        Write(<HelpDesk><Theme><ThemeName>night</ThemeName></Theme><%= Headers("Welcome", "Fees", "Security") %></HelpDesk>)
+        Write(<HelpDesk><Theme><ThemeName>night</ThemeName></Theme></HelpDesk>)
         GetPage(themed)
-        Write(<HelpDesk><%= Headers("Welcome", "Fees", "Security") %></HelpDesk>)
+        Write(<HelpDesk/>)
         Assert.Contains("NewCSS/css/night.css", GetPage(themed))
         Assert.Contains("NewCSS/css/style_IBL_blue.css", GetPage(NewSession()))
     End Sub
@@ -129,6 +129,6 @@ Public Class LoginTextTests
     Public Sub NoHeaderRows_PageStillAnswersWithEmptyHeadings()
         Write(<HelpDesk/>)
         Dim page = GetPage(NewSession())
-        Assert.Equal({"", "", ""}, {Heading(page, "uxlblHeading"), Heading(page, "uxlblHeading1"), Heading(page, "uxlblHeading2")})
+        Assert.Equal({"", "", ""}, Headings(page))
     End Sub
 End Class
